@@ -1,0 +1,100 @@
+Imports System.Windows.Forms
+Imports System.IO
+
+''' <summary>
+''' Saves and loads the payable list in BPData.ezz, which sits in the application's startup folder.
+''' </summary>
+Module BillsPayable
+
+#Region "Write to File"
+
+    '<SUMMARY>
+    'This method is use to write information to file from listview control
+    'Syntax : writeToFileFromList(ByVal lstv as listview) as boolean
+    'param  1 : Listview control.
+    'returns  : Boolean
+    '</SUMMARY>
+    Public Function writeToFileFromList(ByRef lstv As ListView) As Boolean
+        Try
+            writeToFileFromList = True
+            Dim writer As BinaryWriter
+            ' FileMode.Create truncates the file first, so each save replaces the whole list
+            ' rather than appending to it.
+            Dim filestr As New FileStream(Application.StartupPath & "\BPData.ezz", FileMode.Create, FileAccess.ReadWrite)
+            writer = New BinaryWriter(filestr)
+
+            Dim i As Integer
+            Dim loopend As Integer = lstv.Items.Count - 1
+
+
+            ' Every row becomes eight length-prefixed strings in column order, and
+            ' populateListFromFile depends on exactly this order and count.
+            For i = 0 To loopend
+                writer.Write(lstv.Items(i).SubItems(0).Text)
+                writer.Write(lstv.Items(i).SubItems(1).Text)
+                writer.Write(lstv.Items(i).SubItems(2).Text)
+                writer.Write(lstv.Items(i).SubItems(3).Text)
+                writer.Write(lstv.Items(i).SubItems(4).Text)
+                writer.Write(lstv.Items(i).SubItems(5).Text)
+                writer.Write(lstv.Items(i).SubItems(6).Text)
+                writer.Write(lstv.Items(i).SubItems(7).Text)
+            Next
+            writer.Flush()
+            writer.Close()
+            filestr.Close()
+        Catch se As Exception
+            Return False
+        End Try
+
+    End Function
+#End Region
+
+#Region "Read From File"
+    '<SUMMARY>
+    'This method is used to populate listview from the file.
+    'Syntax : 
+    'param 1: Listview control.
+    'returns : Boolean
+    '</SUMMARY>
+    Public Function populateListFromFile(ByRef lstv As ListView) As Boolean
+        ' Returns False on any error, such as no file yet; the list has already been cleared, and
+        ' any rows read before the error remain.
+        Try
+
+            lstv.Items.Clear()
+            populateListFromFile = True
+            Dim reader As BinaryReader
+            Dim filestr As New FileStream(Application.StartupPath & "\BPData.ezz", FileMode.Open, FileAccess.Read)
+            reader = New BinaryReader(filestr)
+            reader.BaseStream.Seek(0, 0)
+
+            Dim i As Integer = 0
+
+            ' Each pass reads one full record, so the file has to hold whole groups of eight
+            ' strings.
+            While filestr.Position < filestr.Length
+                With lstv.Items.Add(reader.ReadString())
+                    .SubItems.Add(reader.ReadString())
+                    .SubItems.Add(reader.ReadString())
+                    .SubItems.Add(reader.ReadString())
+                    .SubItems.Add(reader.ReadString())
+                    .SubItems.Add(reader.ReadString())
+                    ' The seventh string is the remind flag, and "Yes" colours the row Lavender to
+                    ' match rows added in the form.
+                    If .SubItems.Add(reader.ReadString()).Text = "Yes" Then
+                        .BackColor = Color.Lavender
+                    Else
+                        .BackColor = Color.WhiteSmoke
+                    End If
+                    .SubItems.Add(reader.ReadString())
+                End With
+            End While
+            reader.Close()
+            filestr.Close()
+        Catch se As Exception
+            Return False
+        End Try
+    End Function
+#End Region
+
+End Module
