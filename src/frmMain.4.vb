@@ -1104,7 +1104,7 @@ Partial Public Class frmMain
         Me.MinimumSize = New System.Drawing.Size(704, 0)
         Me.Name = "frmMain"
         Me.Opacity = 0
-        Me.ShowInTaskbar = False
+        Me.ShowInTaskbar = True
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Tag = "0"
         Me.Text = "Bill Reminder"

@@ -19,8 +19,10 @@ Partial Public Class frmMain
             ' GetProcessesByName expects the bare name "BillReminder".
             Dim curentProcessName As String = Path.GetFileNameWithoutExtension(currentProcess)
             If Process.GetProcessesByName(curentProcessName).Length > 1 Then
-                Application.Exit()
-                ' Application.Exit does not stop this method, so the Exit Sub is what keeps the
+                ' ExitThread ends the message loop without raising Closing, which frmMain_Closing
+                ' would cancel as Application.Exit does.
+                Application.ExitThread()
+                ' ExitThread does not stop this method, so the Exit Sub is what keeps the
                 ' rest of Load from running.
                 Exit Sub
             End If
@@ -30,7 +32,7 @@ Partial Public Class frmMain
 
         ' If registration fails to initialize, nothing is loaded and the application closes.
         If initializeRegisteration() <> True Then
-            Application.Exit()
+            Application.ExitThread()
             Exit Sub
         End If
         ' Each Checked assignment inside this call raises the matching CheckedChanged handler.

@@ -1,0 +1,11 @@
+''' <summary>
+''' The Bills Receivable report: one line per bill, and Section4 totals the Amount column.
+''' </summary>
+Public Class BRReports
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Sub New()
+        MyBase.New(New String() {"ToFrom", "Particular", "Amount", "DueDate"}, _
+                   New String() {"Recover From", "Subject", "Amount", "Due Date"}, "Amount")
+    End Sub
+End Class
