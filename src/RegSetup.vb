@@ -310,7 +310,7 @@ Public Class Roll_Back_ListItems
     ''' Keeps a reference to the item itself, not a copy, along with its current index for
     ''' reinsertion.
     ''' </summary>
-    Public Function backupList(ByRef blistitem As ListViewItem, ByRef blistview As ListView, ByVal baction As BRaction)
+    Public Function backupList(ByVal blistitem As ListViewItem, ByRef blistview As ListView, ByVal baction As BRaction)
         cUndo = True
         cListView = Nothing
         cListView = blistview

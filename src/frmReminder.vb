@@ -85,7 +85,7 @@ Public Class frmReminder
 
     ' This fills the data in the fields for the bill
     Dim lstvi As ListViewItem
-    Public Function loadFormData(ByRef lstv As ListViewItem)
+    Public Function loadFormData(ByVal lstv As ListViewItem)
         With lstv
             Me.txtboxToFrom.Text = .SubItems(0).Text
             Me.txtboxParticular.Text = .SubItems(1).Text

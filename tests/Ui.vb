@@ -142,7 +142,7 @@ Public Module Ui
         Try
             m.Invoke(target, {args})
         Catch ex As TargetInvocationException
-            Throw ex.InnerException
+            Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
         End Try
     End Sub
 End Module
