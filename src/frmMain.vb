@@ -31,8 +31,22 @@ Partial Public Class frmMain
     ''' </summary>
     <System.STAThread()> _
     Public Shared Sub Main()
+        AddHandler System.Windows.Forms.Application.Idle, AddressOf enableShownForm
         ' Run blocks until this form closes; closing it ends the message loop and Main returns.
         System.Windows.Forms.Application.Run(New frmMain())
+    End Sub
+
+    ''' <summary>
+    ''' Mono enables the windows that a modal dialog disabled only when the dialog closes, and the
+    ''' dialogs here end by hiding, so the last window still shown is enabled again when idle.
+    ''' </summary>
+    Private Shared Sub enableShownForm(ByVal sender As Object, ByVal e As System.EventArgs)
+        For i As Integer = System.Windows.Forms.Application.OpenForms.Count - 1 To 0 Step -1
+            If System.Windows.Forms.Application.OpenForms(i).Visible Then
+                System.Windows.Forms.Application.OpenForms(i).Enabled = True
+                Exit Sub
+            End If
+        Next
     End Sub
 
     ''' <summary>
