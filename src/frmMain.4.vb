@@ -1094,7 +1094,6 @@ Partial Public Class frmMain
         '
         'frmMain
         '
-        Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.ClientSize = New System.Drawing.Size(696, 407)
         Me.Controls.Add(Me.StatusBar)
         Me.Controls.Add(Me.tabControl_Main)
