@@ -2,7 +2,7 @@
 # Builds Bill Reminder and starts it under Mono on the current X display.
 set -euo pipefail
 cd "$(dirname "$0")"
-dotnet build src/BillReminder.vbproj -c Release -nologo -v q -clp:ErrorsOnly
+dotnet build src/BillReminder.vbproj -c Release -nologo -v q -clp:ErrorsOnly\;NoSummary
 out=src/bin/Release/net48
 # Mono gives other copies of a program the name of the runtime's file, so the runtime is started
 # under the program's own name for frmMain's one-copy check to find a copy already running.

@@ -3,7 +3,7 @@
 # Sounds go to ALSA's null device through asound.conf, as on a machine without a sound card.
 set -euo pipefail
 cd "$(dirname "$0")"
-dotnet build tests/BillReminder.Tests.vbproj -nologo -v q -clp:ErrorsOnly
+dotnet build tests/BillReminder.Tests.vbproj -nologo -v q -clp:ErrorsOnly\;NoSummary
 out=$(mktemp)
 export MONO_IOMAP=all ALSA_CONFIG_PATH="$PWD/asound.conf"
 set +e

@@ -62,4 +62,25 @@ Public Class ReportTests
         Assert.Equal("Money owed to me", Shown(viewer)(0))
         Assert.True(greenShown())
     End Sub
+
+    <Fact>
+    Public Sub ReportButtonShowsHistoryOrSaysThereIsNoData()
+        BillHistory.writeToFileFromList(Rows({"Jan-05-2030", "Jan-04-2030", "Paid to Power Co", "$ 40.00", "", "", "Bill Payable", "7", "Power", "Power Co"}))
+        Dim main = StartMain()
+        Ui.AnswerMessage(DialogResult.OK)
+        Ui.Press(main.tbar_Commands, 4)
+        Assert.Equal("No data for reports. The data sheet is empty.", Ui.Messages.Single())
+
+        Dim shownLines As List(Of String) = Nothing
+        Answer(Of frmReportViewer)(Sub(f)
+                                       shownLines = Shown(f)
+                                       Press(f.tbarControls, 5)
+                                   End Sub)
+        main.tabControl_Main.SelectedIndex = 3
+        Ui.Press(main.tbar_Commands, 4)
+
+        Assert.Equal({"Bill Reminder - History Report", "Due Date|Clearance Date|Subject|Payment|Received",
+                      "Jan-05-2030|Jan-04-2030|Paid to Power Co|40.00|-", "Total|||40.00|0.00"}, shownLines)
+        Assert.False(File.Exists(DataFile("HistoryData.xml")))
+    End Sub
 End Class
