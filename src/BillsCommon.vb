@@ -242,11 +242,10 @@ Module BillsCommon
     '</SUMMARY>
     Public Function billPaid(ByRef lstv As ListView, ByRef lstvHistory As ListView) As String
         ' Moves the focused row into history, with the amount in the paid column and the received
-        ' column left empty. Returns the new paid total, column 3. With nothing selected, it
-        ' returns Nothing.
+        ' column left empty. Returns the new paid total, column 3, also when nothing is selected.
         If lstv.SelectedItems.Count = 0 Then
             MessageBox.Show("Please select an record from list.", "Bill Reminder", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Exit Function
+            Return sumColumn(lstvHistory, 3)
         End If
         Dim activeitem As ListViewItem = lstv.FocusedItem
         lstv.Items.Remove(lstv.FocusedItem)
@@ -270,7 +269,7 @@ Module BillsCommon
         ' is column 4.
         If lstv.SelectedItems.Count = 0 Then
             MessageBox.Show("Please select an record from list.", "Bill Reminder", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Exit Function
+            Return sumColumn(lstvHistory, 4)
         End If
         Dim activeitem As ListViewItem = lstv.FocusedItem
         lstv.Items.Remove(lstv.FocusedItem)
@@ -311,7 +310,7 @@ Module BillsCommon
             getDecimalAmount = "0.00"
         Else
             Dim decimalpoint As Integer
-            value = Math.Round(CDbl(value), 2).ToString("###,###.##")
+            value = Math.Round(CDbl(value), 2).ToString("###,##0.##")
             If value.LastIndexOf(".") >= 0 Then
                 ' Counts the decimal digits plus one, then pads with zeros until there are two
                 ' decimals.
