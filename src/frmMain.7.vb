@@ -270,10 +270,11 @@ Partial Public Class frmMain
     End Sub
     Private Function InitializeSettingsTab()
         ApplicationSettings.loadSettingsFromFile()
+        Dim popup As Allow = ApplicationSettings.ShowPopup, wave As Allow = ApplicationSettings.PlayReminderBgSound
         chkbox_Remind.Checked = ApplicationSettings.RemindBills
         numUpDwn_Days.Value = ApplicationSettings.DaysBefore
-        chkbox_popup.Checked = ApplicationSettings.ShowPopup
-        chkbox_PlayWave.Checked = ApplicationSettings.PlayReminderBgSound
+        chkbox_popup.Checked = popup
+        chkbox_PlayWave.Checked = wave
         txtbox_Play.Text = ApplicationSettings.ReminderBgSoundFile
         chk_LoadOnStart.Checked = ApplicationSettings.LoadOnStartUp
         chkbox_MinOnStart.Checked = ApplicationSettings.MinimizeOnStart
