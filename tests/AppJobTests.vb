@@ -19,11 +19,11 @@ Public Class SettingsJobTests
                                              f.Controls.OfType(Of ComboBox)().First(Function(c) c.Text = "").Text = wave
                                              f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
                                          End Sub)
-        main.btnBrowseWave.PerformClick()
+        Ui.Raise(main.btnBrowseWave, "OnClick", EventArgs.Empty)
         Assert.Equal(wave, main.txtbox_Play.Text)
         Try
             Environment.SetEnvironmentVariable("BR_SOUND_FILE", sound)
-            main.btnPlayWave.PerformClick()
+            Ui.Raise(main.btnPlayWave, "OnClick", EventArgs.Empty)
         Finally
             Environment.SetEnvironmentVariable("BR_SOUND_FILE", Nothing)
         End Try
@@ -147,7 +147,7 @@ Public Class RegistrationJobTests
         For Each key In {"ABCDE-FGHIJ", "ABCDE-FGHIJ-KLMNO-PQRST-UVWXZ"}
             main.txtbox_UnlockCode.Text = key
             Ui.AnswerMessage(DialogResult.OK)
-            main.btn_Register.PerformClick()
+            Ui.Raise(main.btn_Register, "OnClick", EventArgs.Empty)
         Next
         Assert.Equal(Enumerable.Repeat("Invalid Key, Please Retype.", 2), Ui.Messages)
         Assert.Equal(stored, RegSetup.ReadValue("Key"))
