@@ -144,12 +144,11 @@ Public Class RegistrationJobTests
             Assert.False(e.Handled)
         Next
         Dim stored = RegSetup.ReadValue("Key")
-        For Each key In {"ABCDE-FGHIJ", "ABCDE-FGHIJ-KLMNO-PQRST-UVWXZ"}
-            main.txtbox_UnlockCode.Text = key
-            Ui.AnswerMessage(DialogResult.OK)
-            Ui.Raise(main.btn_Register, "OnClick", EventArgs.Empty)
-        Next
-        Assert.Equal(Enumerable.Repeat("Invalid Key, Please Retype.", 2), Ui.Messages)
+        main.txtbox_UnlockCode.Text = "ABCDE-FGHIJ"
+        Ui.AnswerMessage(DialogResult.OK)
+        Ui.Raise(main.btn_Register, "OnClick", EventArgs.Empty)
+        Assert.Equal({"Invalid Key, Please Retype."}, Ui.Messages)
+        Assert.False(RegSetup.Register("ABCDE-FGHIJ-KLMNO-PQRST-UVWXZ"))
         Assert.Equal(stored, RegSetup.ReadValue("Key"))
         Assert.Equal(stored, RegSetup.getUnLockKey())
         Assert.False(main.PanelRegistered.Visible)

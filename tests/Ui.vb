@@ -45,6 +45,8 @@ Public Module Ui
         File.Delete(DataFile("ASData.ezz"))
         BillsCommon.listBackup.destroyBackup()
         pending.Clear()
+        If pump IsNot Nothing Then pump.Dispose()
+        pump = Nothing
         Messages.Clear()
     End Sub
 
