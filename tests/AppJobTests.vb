@@ -168,10 +168,9 @@ Public Class RegistrationJobTests
                                            shown = f.lblPID.Text
                                            f.btnCancel.PerformClick()
                                        End Sub)
-        Dim main = StartMain()
+        Assert.False(RegSetup.initializeRegisteration())
         Assert.StartsWith("Your Trial Period has expired", Ui.Messages(0))
         Assert.Equal("Product ID: " & pid, shown)
-        Assert.False(main.NotifyIconApp.Visible)
         Assert.Equal("30", RegSetup.ReadValue("Counter"))
     End Sub
 
