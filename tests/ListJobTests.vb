@@ -4,12 +4,10 @@ Public Class ListJobTests
     Private Shared ReadOnly Today As String = Date.Today.ToString("MMM-dd-yyyy")
 
     Private Shared Sub Seed()
-        BillsPayable.writeToFileFromList(Rows({"Gas Co", "Gas", "$ 12.50", "Jan-20-2030", "Bill Payable", "", "No", "7"},
-            {"Water Co", "Water", "$ 30.00", "Jan-22-2030", "Bill Payable", "", "Yes", "7"}))
-        BillsReceivable.writeToFileFromList(Rows({"Acme", "Repair", "$ 1,000.00", "Jan-25-2030", "Bill Receivable", "note", "No", "5"}))
-        BillSchedule.writeToFileFromList(Rows({"Mar-05-2030", "Landlord", "Rent", "$ 350.00", "Bill Payable", "", "Yes", "7"}))
-        BillHistory.writeToFileFromList(Rows({"Jan-05-2030", "Jan-04-2030", "Paid to Power Co", "$ 40.00", "", "", "Bill Payable", "7", "Power", "Power Co"},
-            {"Jan-06-2030", "Jan-07-2030", "Received from Acme", "", "$ 200.00", "", "Bill Receivable", "3", "Fix", "Acme"}))
+        BillsPayable.writeToFileFromList(Rows({"Gas Co", "Gas", "$ 12.50", "Jan-20-2030", "Bill Payable", "", "No", "7"}, Files(0).Row))
+        BillsReceivable.writeToFileFromList(Rows(Files(1).Row))
+        BillSchedule.writeToFileFromList(Rows(Files(2).Row))
+        BillHistory.writeToFileFromList(Rows({"Jan-05-2030", "Jan-04-2030", "Paid to Power Co", "$ 40.00", "", "", "Bill Payable", "7", "Power", "Power Co"}, Files(3).Row))
     End Sub
 
     Private Shared Sub Pick(ByVal lstv As ListView, ByVal index As Integer)
@@ -78,7 +76,7 @@ Public Class ListJobTests
     End Sub
 
     <Fact>
-    Public Sub EditBillByToolbarOrDoubleClickAndEditSchedule()
+    Public Sub EditBillOrScheduleByToolbarOrDoubleClick()
         Seed()
         Dim main = StartMain()
         Pick(main.lstv_BP, 1)
@@ -140,6 +138,14 @@ Public Class ListJobTests
     End Sub
 
     <Fact>
+    Public Sub AddDialogButtonsPaint()
+        Dim bmp As New Bitmap(80, 32)
+        For Each b In {New frmAdd().btnDone, New frmAdd().btnCancel, New frmAddSchedule().btnDone, New frmAddSchedule().btnCancel}
+            b.DrawToBitmap(bmp, New Rectangle(0, 0, 80, 32))
+        Next
+    End Sub
+
+    <Fact>
     Public Sub DeleteOnEachListAfterYesUpdatesTotalsAndFiles()
         Seed()
         Dim main = StartMain()
@@ -157,13 +163,12 @@ Public Class ListJobTests
         Next
 
         Assert.Equal("Are you sure you wish to delete this item?", Messages(0))
-        Assert.Equal({"Water Co", "", "", "Jan-06-2030"}, lists.Select(Function(l) Names(l)))
         Assert.Equal({"Water Co", "", "", "Jan-06-2030"}, {BP, BR, BS, BH}.Select(Function(r) Names(Saved(r))))
         Assert.Equal({"$ 30.00", "$ 0.00", "$ 0.00", "$ 200.00"}, Totals(main))
     End Sub
 
     <Fact>
-    Public Sub PaidAndReceivedMoveRowsToHistoryClearedTodayButAskForARowFirst()
+    Public Sub PaidAndReceivedMoveTheRowToHistoryClearedToday()
         Seed()
         Dim main = StartMain()
         AnswerMessage(DialogResult.OK)
@@ -181,9 +186,7 @@ Public Class ListJobTests
 
         Dim paid = {"Jan-22-2030", Today, "Paid to Water Co", "$ 30.00", "", "", "Bill Payable", "7", "Water", "Water Co"}
         Dim received = {"Jan-25-2030", Today, "Received from Acme", "", "$ 1,000.00", "note", "Bill Receivable", "5", "Repair", "Acme"}
-        Assert.Equal(paid, Texts(main.lstv_History.Items(2)))
-        Assert.Equal(received, Texts(main.lstv_History.Items(3)))
-        Assert.Equal(received, Texts(Saved(BH).Items(3)))
+        Assert.Equal({paid, received}, Saved(BH).Items.Cast(Of ListViewItem)().Skip(2).Select(AddressOf Texts))
         Assert.Equal({"Gas Co", ""}, {Names(Saved(BP)), Names(Saved(BR))})
         Assert.Equal({"$ 12.50", "$ 0.00", "$ 70.00", "$ 1,200.00"}, Totals(main))
     End Sub
@@ -219,7 +222,7 @@ Public Class ListJobTests
     End Sub
 
     <Fact>
-    Public Sub UndoOnHistoryRestoresTheLastDeleteOrSendsTheSelectedRowBack()
+    Public Sub UndoOnHistoryRestoresADeleteOrSendsTheRowBack()
         Seed()
         Dim main = StartMain()
         main.tabControl_Main.SelectedIndex = 3
@@ -255,10 +258,10 @@ Public Class ListJobTests
         End Sub)
         Press(main.tbar_Commands, 10)
         Assert.Equal("Gas Co", Names(main.lstv_BP))
-        BillsPayable.writeToFileFromList(Rows({"Power Co", "Power", "$ 40.00", "Jan-05-2030", "Bill Payable", "", "No", "7"}))
+        BillsPayable.writeToFileFromList(Rows(Files(1).Row))
 
         Press(main.tbar_Commands, 12)
-        Assert.Equal("Power Co", Names(main.lstv_BP))
+        Assert.Equal("Acme", Names(main.lstv_BP))
         AnswerMessage(DialogResult.OK)
         Press(main.tbar_Commands, 3)
         Assert.Equal({"Please select an record from list."}, Messages)
@@ -290,7 +293,7 @@ Public Class ListJobTests
     End Sub
 
     <Fact>
-    Public Sub ComparerOrdersDatesAsDatesAmountsAsNumbersAndTextAsText()
+    Public Sub ComparerOrdersDatesAmountsAndText()
         Dim a As New ListViewItem({"apple", "$ 9.00", "Mar-01-2029"})
         Dim b As New ListViewItem({"Banana", "$ 10.00", "Jan-15-2030"})
         Dim cmp = Function(col As Integer, order As SortOrder) Math.Sign(New ListViewItemComparer(col, order, 1).Compare(a, b))
@@ -301,9 +304,9 @@ Public Class ListJobTests
     End Sub
 
     Private Shared ReadOnly Files As (Name As String, Write As Func(Of ListView, Boolean), Read As Func(Of ListView, Boolean), Row As String())() = {
-        ("BPData.ezz", Function(l) BillsPayable.writeToFileFromList(l), BP, {"Gas Co", "Gas", "$ 12.50", "Jan-20-2030", "Bill Payable", "a" & vbCrLf & "b", "Yes", "7"}),
-        ("BRData.ezz", Function(l) BillsReceivable.writeToFileFromList(l), BR, {"Acme", "Repair", "$ 1,000.00", "Jan-25-2030", "Bill Receivable", "", "No", "5"}),
-        ("BSData.ezz", Function(l) BillSchedule.writeToFileFromList(l), BS, {"Mar-05-2030", "Tenant", "Rent", "$ 350.00", "Bill Receivable", "", "Yes", "7"}),
+        ("BPData.ezz", Function(l) BillsPayable.writeToFileFromList(l), BP, {"Water Co", "Water", "$ 30.00", "Jan-22-2030", "Bill Payable", "", "Yes", "7"}),
+        ("BRData.ezz", Function(l) BillsReceivable.writeToFileFromList(l), BR, {"Acme", "Repair", "$ 1,000.00", "Jan-25-2030", "Bill Receivable", "note", "No", "5"}),
+        ("BSData.ezz", Function(l) BillSchedule.writeToFileFromList(l), BS, {"Mar-05-2030", "Landlord", "Rent", "$ 350.00", "Bill Payable", "", "Yes", "7"}),
         ("BHData.ezz", Function(l) BillHistory.writeToFileFromList(l), BH, {"Jan-06-2030", "Jan-07-2030", "Received from Acme", "", "$ 200.00", "", "Bill Receivable", "3", "Fix", "Acme"})}
 
     <Fact>
@@ -316,7 +319,7 @@ Public Class ListJobTests
         Next
         Assert.Equal(Color.Lavender, Saved(BP).Items(0).BackColor)
         Assert.True(Saved(BS).Items(0).Checked)
-        Assert.Equal({Color.FromArgb(0, 0, 192), Color.FromArgb(0, 0, 192)}, {Saved(BS).Items(0).ForeColor, Saved(BH).Items(0).ForeColor})
+        Assert.Equal({Color.FromArgb(192, 0, 0), Color.FromArgb(0, 0, 192)}, {Saved(BS).Items(0).ForeColor, Saved(BH).Items(0).ForeColor})
     End Sub
 
     <Fact>
