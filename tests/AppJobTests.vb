@@ -166,7 +166,7 @@ Public Class RegistrationJobTests
         Ui.AnswerMessage(DialogResult.OK)
         Ui.Answer(Of frmRegisteration)(Sub(f)
                                            shown = f.lblPID.Text
-                                           f.btnCancel.PerformClick()
+                                           Ui.Raise(f.btnCancel, "OnClick", EventArgs.Empty)
                                        End Sub)
         Assert.False(RegSetup.initializeRegisteration())
         Assert.StartsWith("Your Trial Period has expired", Ui.Messages(0))
@@ -216,7 +216,7 @@ Public Class WindowJobTests
 
     Private Shared Sub Pick(ByVal item As MenuItem)
         Assert.True(item.Enabled)
-        item.PerformClick()
+        Ui.Raise(item, "OnClick", EventArgs.Empty)
     End Sub
 End Class
 
@@ -229,11 +229,11 @@ Public Class MenuJobTests
         For i = 1 To 2
             Ui.Answer(Of frmAbout)(Sub(f)
                                        seen += 1
-                                       f.btnOK.PerformClick()
+                                       Ui.Raise(f.btnOK, "OnClick", EventArgs.Empty)
                                    End Sub)
         Next
-        main.MenuItem2.PerformClick()
-        main.miAboutUs.PerformClick()
+        Ui.Raise(main.MenuItem2, "OnClick", EventArgs.Empty)
+        Ui.Raise(main.miAboutUs, "OnClick", EventArgs.Empty)
         Assert.Equal(2, seen)
         Assert.Empty(Application.OpenForms.OfType(Of frmAbout)())
     End Sub
@@ -248,7 +248,7 @@ Public Class MenuJobTests
         Ui.Press(main.tbar_Commands, 9)
         Assert.Equal("Web Site: http:\\www.vendor.example", main.StatusBar.Panels(0).Text)
         For Each item In {main.MenuItem1, main.miHelp, main.MenuItem3, main.MenuItem4}
-            item.PerformClick()
+            Ui.Raise(item, "OnClick", EventArgs.Empty)
         Next
     End Sub
 End Class
@@ -276,7 +276,7 @@ Public Class SoundJobTests
                                          f.txtbox_ToOrFrom.Text = "Acme"
                                          f.txtbox_Particular.Text = "Repair"
                                          f.txtbox_Amount.Text = "10"
-                                         f.btnDone.PerformClick()
+                                         Ui.Raise(f.btnDone, "OnClick", EventArgs.Empty)
                                      End Sub)
                 Ui.Press(main.tbar_Commands, 0)
                 Assert.Equal(turnedOn, Heard(turnedOn))

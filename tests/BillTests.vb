@@ -6,12 +6,12 @@ Public Class BillTests
         Dim main = StartMain()
         Ui.Answer(Of frmAdd)(Sub(f)
                                  f.txtbox_ToOrFrom.Text = "Gas Co"
-                                 f.btnDone.PerformClick()
+                                 Ui.Raise(f.btnDone, "OnClick", EventArgs.Empty)
                                  Assert.True(f.Visible)
                                  f.txtbox_Particular.Text = "Gas"
                                  f.txtbox_Amount.Text = "1234"
                                  f.txtbox_Amount_decimals.Text = "50"
-                                 f.btnDone.PerformClick()
+                                 Ui.Raise(f.btnDone, "OnClick", EventArgs.Empty)
                              End Sub)
         Ui.Press(main.tbar_Commands, 0)
 

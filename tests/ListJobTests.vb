@@ -47,7 +47,7 @@ Public Class ListJobTests
             f.txtbox_Particular.Text = "Repair"
             f.txtbox_Amount.Text = "75"
             f.txtbox_Amount_decimals.Text = "05"
-            f.btnDone.PerformClick()
+            Ui.Raise(f.btnDone, "OnClick", EventArgs.Empty)
         End Sub)
         Press(main.tbar_Commands, 0)
 
@@ -66,7 +66,7 @@ Public Class ListJobTests
             f.txtbox_Amount.Text = "350"
             f.dtp_Date.Value = New Date(2030, 3, 5)
             f.rbtn_BR.Checked = True
-            f.btnDone.PerformClick()
+            Ui.Raise(f.btnDone, "OnClick", EventArgs.Empty)
         End Sub)
         Press(main.tbar_Commands, 0)
 
@@ -83,7 +83,7 @@ Public Class ListJobTests
         Answer(Of frmAdd)(Sub(f)
             f.txtbox_Amount.Text = "45"
             f.chkbox_Remind.Checked = False
-            f.btnDone.PerformClick()
+            Ui.Raise(f.btnDone, "OnClick", EventArgs.Empty)
         End Sub)
         Press(main.tbar_Commands, 1)
         Assert.Equal({"Water Co", "Water", "$ 45.00", "Jan-22-2030", "Bill Payable", "", "No", "7"}, Texts(main.lstv_BP.Items(1)))
@@ -94,7 +94,7 @@ Public Class ListJobTests
         Pick(main.lstv_BR, 0)
         Answer(Of frmAdd)(Sub(f)
             f.txtbox_ToOrFrom.Text = "Acme Ltd"
-            f.btnDone.PerformClick()
+            Ui.Raise(f.btnDone, "OnClick", EventArgs.Empty)
         End Sub)
         Raise(main.lstv_BR, "OnDoubleClick", EventArgs.Empty)
         Assert.Equal("Acme Ltd", Saved(BR).Items(0).Text)
@@ -105,7 +105,7 @@ Public Class ListJobTests
             f.txtbox_Amount.Text = "400"
             f.rbtn_BR.Checked = True
             f.chkbox_RemindIt.Checked = False
-            f.btnDone.PerformClick()
+            Ui.Raise(f.btnDone, "OnClick", EventArgs.Empty)
         End Sub)
         Press(main.tbar_Commands, 1)
         Dim row = {"Mar-05-2030", "Landlord", "Rent", "$ 400.00", "Bill Receivable", "", "No", "7"}
@@ -121,7 +121,7 @@ Public Class ListJobTests
         Dim seen As New List(Of String)
         Dim look = Sub(done As Button, amount As TextBox, cancel As Button)
             seen.Add(done.Visible & " " & amount.ReadOnly & " " & amount.Text)
-            cancel.PerformClick()
+            Ui.Raise(cancel, "OnClick", EventArgs.Empty)
         End Sub
         For t = 0 To 3
             main.tabControl_Main.SelectedIndex = t
@@ -204,7 +204,7 @@ Public Class ListJobTests
         Pick(main.lstv_BP, 1)
         Answer(Of frmAdd)(Sub(f)
             f.txtbox_Amount.Text = "45"
-            f.btnDone.PerformClick()
+            Ui.Raise(f.btnDone, "OnClick", EventArgs.Empty)
         End Sub)
         Press(main.tbar_Commands, 1)
         Press(main.tbar_Commands, 11)
@@ -214,7 +214,7 @@ Public Class ListJobTests
             f.txtbox_ToOrFrom.Text = "Phone Co"
             f.txtbox_Particular.Text = "Phone"
             f.txtbox_Amount.Text = "9"
-            f.btnDone.PerformClick()
+            Ui.Raise(f.btnDone, "OnClick", EventArgs.Empty)
         End Sub)
         Press(main.tbar_Commands, 0)
         Press(main.tbar_Commands, 11)
@@ -254,7 +254,7 @@ Public Class ListJobTests
         Dim main = StartMain()
         Answer(Of frmFilter)(Sub(f)
             f.cmbCreditors.SelectedItem = "Gas Co"
-            f.btnApplyFilter.PerformClick()
+            Ui.Raise(f.btnApplyFilter, "OnClick", EventArgs.Empty)
         End Sub)
         Press(main.tbar_Commands, 10)
         Assert.Equal("Gas Co", Names(main.lstv_BP))

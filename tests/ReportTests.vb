@@ -36,7 +36,7 @@ Public Class ReportTests
 
         Answer(Of frmGoTo)(Sub(f)
                                f.txtboxPgNo.Text = "3"
-                               f.btnGo.PerformClick()
+                               Ui.Raise(f.btnGo, "OnClick", EventArgs.Empty)
                            End Sub)
         Press(viewer.tbarControls, 4)
         Assert.Equal({"Payee 81|Bill|1.00|Jan-20-2030", "Total||81.00|"}, Shown(viewer).Skip(2))
@@ -55,7 +55,7 @@ Public Class ReportTests
         Answer(Of frmCustomizeReport)(Sub(f)
                                           f.txtTitle.Text = "Money owed to me"
                                           f.lblColorSample.BackColor = Color.LightGreen
-                                          f.btnApply.PerformClick()
+                                          Ui.Raise(f.btnApply, "OnClick", EventArgs.Empty)
                                       End Sub)
         Press(viewer.tbarControls, 11)
 

@@ -12,6 +12,14 @@ Public Class TimedJobTests
         Return {name, "Subject", "$ 10.00", due.ToString(ApplicationSettings.dateformat), type, "", remind, days}
     End Function
 
+    ''' <summary>
+    ''' Clicks a dialog button. Under Mono a dialog can be answered before its buttons are
+    ''' selectable, and PerformClick then does nothing.
+    ''' </summary>
+    Private Shared Sub Click(ByVal button As Button)
+        Ui.Raise(button, "OnClick", EventArgs.Empty)
+    End Sub
+
     Private Shared Function Names(ByVal lstv As ListView, Optional ByVal col As Integer = 0) As String()
         Return lstv.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(col).Text).ToArray()
     End Function
@@ -24,7 +32,7 @@ Public Class TimedJobTests
         Dim main = StartMain()
         Ui.Answer(Of frmFilter)(Sub(f)
                                     f.cmbCreditors.SelectedItem = "Gas Co"
-                                    f.btnApplyFilter.PerformClick()
+                                    Click(f.btnApplyFilter)
                                 End Sub)
         Ui.Press(main.tbar_Commands, 10)
         Assert.Equal({"Gas Co", "Gas Co"}, Names(main.lstv_BP))
@@ -52,7 +60,7 @@ Public Class TimedJobTests
                                     f.chkFilterOnDate.Checked = True
                                     f.dtp_Date.Value = #3/10/2030#
                                     f.cmbDateCriteria.SelectedItem = ">="
-                                    f.btnApplyFilter.PerformClick()
+                                    Click(f.btnApplyFilter)
                                 End Sub)
         Ui.Press(main.tbar_Commands, 10)
         Assert.Equal({"Bolt", "Cork"}, Names(main.lstv_BR))
@@ -71,7 +79,7 @@ Public Class TimedJobTests
                                     f.chkFilterBWTwoDates.Checked = True
                                     f.dtp_Date1.Value = #1/5/2030#
                                     f.dtp_Date2.Value = #1/9/2030#
-                                    f.btnApplyFilter.PerformClick()
+                                    Click(f.btnApplyFilter)
                                 End Sub)
         Ui.Press(main.tbar_Commands, 10)
         Assert.Equal({"B", "C"}, Names(main.lstv_History, 9))
@@ -85,7 +93,7 @@ Public Class TimedJobTests
         Dim main = StartMain()
         Ui.Answer(Of frmFilter)(Sub(f)
                                     f.cmbCreditors.SelectedItem = "Water Co"
-                                    f.btnHighLight.PerformClick()
+                                    Click(f.btnHighLight)
                                 End Sub)
         Ui.Press(main.tbar_Commands, 10)
         Assert.Equal({"Gas Co", "Water Co"}, Names(main.lstv_BP))
@@ -106,9 +114,9 @@ Public Class TimedJobTests
         Dim main = StartMain()
         Ui.Answer(Of frmReminder)(Sub(f)
                                       Assert.Equal("You have a Bill to pay.", f.lblFormTitle.Text)
-                                      f.btnPaidIt.PerformClick()
+                                      Click(f.btnPaidIt)
                                   End Sub)
-        Ui.Answer(Of frmReminder)(Sub(f) f.btnReceivedIt.PerformClick())
+        Ui.Answer(Of frmReminder)(Sub(f) Click(f.btnReceivedIt))
         Ui.Raise(main.Timer_Reminder, "OnTick", EventArgs.Empty)
 
         Assert.Equal(0, main.lstv_BP.Items.Count)
@@ -130,18 +138,18 @@ Public Class TimedJobTests
         Ui.Answer(Of frmReminder)(Sub(f)
                                       f.dtpNewDate.Value = Date.Today.AddDays(20)
                                       f.numUDdaysBefore.Value = 3
-                                      f.btnRemindAgain.PerformClick()
+                                      Click(f.btnRemindAgain)
                                   End Sub)
         Ui.Raise(main.Timer_Reminder, "OnTick", EventArgs.Empty)
         Dim again = main.lstv_BP.Items(0)
         Assert.Equal(Date.Today.AddDays(20), CDate(again.SubItems(3).Text))
         Assert.Equal({"Yes", "3"}, {again.SubItems(6).Text, again.SubItems(7).Text})
 
-        Ui.Answer(Of frmReminder)(Sub(f) f.btnKeepIt.PerformClick())
+        Ui.Answer(Of frmReminder)(Sub(f) Click(f.btnKeepIt))
         Ui.Raise(main.Timer_Reminder, "OnTick", EventArgs.Empty)
         Assert.Equal("No", main.lstv_BP.Items(1).SubItems(6).Text)
 
-        Ui.Answer(Of frmReminder)(Sub(f) f.btnDeleteBill.PerformClick())
+        Ui.Answer(Of frmReminder)(Sub(f) Click(f.btnDeleteBill))
         Ui.Raise(main.Timer_Reminder, "OnTick", EventArgs.Empty)
         Assert.Equal({"Again", "Keep"}, Names(main.lstv_BP))
         Dim saved As New ListView()
