@@ -17,7 +17,7 @@ Public Class SettingsJobTests
         main.chkbox_popup.Checked = False
         AnswerTitled("Select wave file", Sub(f)
                                              f.Controls.OfType(Of ComboBox)().First(Function(c) c.Text = "").Text = wave
-                                             f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                                             Ui.Raise(f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open"), "OnClick", EventArgs.Empty)
                                          End Sub)
         Ui.Raise(main.btnBrowseWave, "OnClick", EventArgs.Empty)
         Assert.Equal(wave, main.txtbox_Play.Text)
