@@ -23,6 +23,7 @@ Public Class StartTests
         Assert.Matches("^Product ID: \d{5}(-\d{5}){4}$", main.lbl_PID.Text)
         Assert.True(File.Exists(DataFile("ASData.ezz")))
         Assert.True(main.NotifyIconApp.Visible)
+        Assert.NotNull(main.NotifyIconApp.Icon)
         Assert.True(main.Opacity < 1)
     End Sub
 End Class
