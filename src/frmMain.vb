@@ -68,6 +68,9 @@ Partial Public Class frmMain
             If Not (components Is Nothing) Then
                 components.Dispose()
             End If
+            ' Mono's NotifyIcon does not join the container it is given. Left to its finalizer, it
+            ' takes the tray icon down after the message loop has ended and the exit hangs.
+            NotifyIconApp.Dispose()
         End If
         MyBase.Dispose(disposing)
     End Sub

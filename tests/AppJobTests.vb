@@ -208,9 +208,12 @@ Public Class WindowJobTests
         Assert.False(main.Visible)
         Ui.Raise(main.NotifyIconApp, "OnDoubleClick", EventArgs.Empty)
         Assert.True(main.Visible)
+        Dim trayIconDisposed = False
+        AddHandler main.NotifyIconApp.Disposed, Sub() trayIconDisposed = True
         File.Delete(DataFile("ASData.ezz"))
         Pick(main.miClose)
         Assert.True(main.IsDisposed)
+        Assert.True(trayIconDisposed)
         Assert.True(File.Exists(DataFile("ASData.ezz")))
     End Sub
 
