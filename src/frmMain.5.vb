@@ -54,6 +54,12 @@ Partial Public Class frmMain
                 Me.ListsHighLight = 0
             End If
         End If
+        ' Under Mono a list that took rows while its tab was hidden shows a blank header that takes
+        ' no clicks; an update cycle once the tab shows brings it back.
+        For Each lstv As ListView In New ListView() {Me.lstv_BP, Me.lstv_BR, Me.lstv_Schedulling, Me.lstv_History}
+            lstv.BeginUpdate()
+            lstv.EndUpdate()
+        Next
         ' Runs on every tab change, after any list has been reloaded.
         applyToolbar()
     End Sub
