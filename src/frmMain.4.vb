@@ -833,7 +833,7 @@ Partial Public Class frmMain
         Me.numUpDwn_Days.ReadOnly = True
         Me.numUpDwn_Days.Size = New System.Drawing.Size(40, 22)
         Me.numUpDwn_Days.TabIndex = 0
-        Me.numUpDwn_Days.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        ' TextAlign stays Left: Mono draws no text in a NumericUpDown this narrow that aligns it Right.
         Me.numUpDwn_Days.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'chkbox_Remind
