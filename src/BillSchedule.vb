@@ -201,9 +201,9 @@ Module BillSchedule
     For lvsi = 0 To lstv.Items.Count - 1
       lvw = lstv.Items(lvsi)
       If lvw.SubItems(6).Text = "Yes" Then
-        ' Only the month is compared, not the year. Advancing the date by one month below means a
-        ' later call in the same month no longer matches this row.
-        If CDate(lvw.SubItems(0).Text).Month = Now.Month Then
+        ' A row due this month, or in a month already passed, is copied. Its date then moves on by
+        ' one month, so a row months behind is copied once a call until it reaches next month.
+        If DateDiff(DateInterval.Month, Now, CDate(lvw.SubItems(0).Text)) <= 0 Then
           ' The undo backup is discarded for each copied row unless the pending undo is a delete.
           If listBackup.undoState <> BRaction.DELETE Then listBackup.destroyBackup()
           If lvw.SubItems(4).Text = "Bill Payable" Then

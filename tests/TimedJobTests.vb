@@ -198,7 +198,7 @@ Public Class TimedJobTests
     ' ---------- Job 15: monthly schedules ----------
 
     ''' <summary>
-    ''' Only the month is compared with today's, so the rows are dated this month. The payable row
+    ''' Rows due this month or a month already passed are copied, not those due next year. The payable row
     ''' falls on the last day, so its step ends on the last day of a shorter next month (31 January
     ''' steps to the end of February).
     ''' </summary>
@@ -212,17 +212,19 @@ Public Class TimedJobTests
         BillSchedule.writeToFileFromList(Rows({last.ToString(f), "Landlord", "Rent", "$ 350.00", "Bill Payable", "", "Yes", "7"},
                                               {first.ToString(f), "Tenant", "Rent", "$ 90.00", "Bill Receivable", "", "Yes", "7"},
                                               {first.ToString(f), "Club", "Fee", "$ 5.00", "Bill Payable", "", "No", "7"},
-                                              {nextMonth.ToString(f), "Later", "Fee", "$ 6.00", "Bill Payable", "", "Yes", "7"}))
+                                              {nextMonth.ToString(f), "Later", "Fee", "$ 6.00", "Bill Payable", "", "Yes", "7"},
+                                              {first.AddMonths(-1).ToString(f), "Missed", "Fee", "$ 7.00", "Bill Payable", "", "Yes", "7"},
+                                              {first.AddYears(1).ToString(f), "NextYear", "Fee", "$ 8.00", "Bill Payable", "", "Yes", "7"}))
         Dim main = StartMain()
         Ui.Raise(main.Timer_Schedule, "OnTick", EventArgs.Empty)
 
-        Assert.Equal({"Landlord"}, Names(main.lstv_BP))
+        Assert.Equal({"Landlord", "Missed"}, Names(main.lstv_BP))
         Assert.Equal(last.ToString(f), main.lstv_BP.Items(0).SubItems(3).Text)
-        Assert.Equal("$ 350.00", main.lbl_BP_TBP.Text)
+        Assert.Equal("$ 357.00", main.lbl_BP_TBP.Text)
         Assert.Equal({"Tenant"}, Names(main.lstv_BR))
         Dim saved As New ListView()
         BillSchedule.populateListFromFile(saved)
-        Assert.Equal({stepped.ToString(f), nextMonth.ToString(f), first.ToString(f), nextMonth.ToString(f)}, Names(saved))
+        Assert.Equal({stepped.ToString(f), nextMonth.ToString(f), first.ToString(f), nextMonth.ToString(f), first.ToString(f), first.AddYears(1).ToString(f)}, Names(saved))
 
         main.lstv_Schedulling.Items(2).Checked = True
         Assert.Equal("Yes", main.lstv_Schedulling.Items(2).SubItems(6).Text)
