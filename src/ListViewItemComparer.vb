@@ -6,7 +6,8 @@ Public Class ListViewItemComparer
     Implements IComparer
     Private col As Integer
     Private colsortorder As SortOrder
-    Private numericColNo As Byte
+    ' No column has the number -1, so a comparer made without a numeric column sorts none as one.
+    Private numericColNo As Integer = -1
     Public Sub New()
         col = 0
     End Sub

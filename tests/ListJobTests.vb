@@ -301,6 +301,7 @@ Public Class ListJobTests
         Assert.Equal({-1, -1, -1}, {0, 1, 2}.Select(Function(c) cmp(c, SortOrder.Ascending)))
         Assert.Equal({1, 1, 1}, {0, 1, 2}.Select(Function(c) cmp(c, SortOrder.Descending)))
         Assert.Equal(0, cmp(0, SortOrder.None))
+        Assert.Equal(-1, Math.Sign(New ListViewItemComparer(0, SortOrder.Ascending).Compare(a, b)))
     End Sub
 
     Private Shared ReadOnly Files As (Name As String, Write As Func(Of ListView, Boolean), Read As Func(Of ListView, Boolean), Row As String())() = {
