@@ -609,7 +609,7 @@ Partial Public Class frmMain
 
             If Me.tabControl_Main.SelectedIndex = 0 Then
 
-                ' On tabs 0 to 2 all four lists are saved after a restore, so whichever list the
+                ' On every tab all four lists are saved after a restore, so whichever list the
                 ' backup held is written to its file.
                 If BillsCommon.listBackup.restoreList Then
 
@@ -695,6 +695,7 @@ Partial Public Class frmMain
                         BillsPayable.writeToFileFromList(lstv_BP)
                         BillsReceivable.writeToFileFromList(lstv_BR)
                         BillHistory.writeToFileFromList(lstv_History)
+                        BillSchedule.writeToFileFromList(lstv_Schedulling)
                         StatusBar.Panels(0).Text = "Undo performed"
 
                     End If

@@ -246,6 +246,14 @@ Public Class ListJobTests
         Assert.Equal({"Acme", "Fix", "$ 200.00", "Jan-06-2030", "Bill Receivable", "", "No", "3"}, Texts(Saved(BR).Items(1)))
         Assert.Equal(0, Saved(BH).Items.Count)
         Assert.Equal({"$ 82.50", "$ 1,200.00", "$ 0.00", "$ 0.00"}, Totals(main))
+
+        main.tabControl_Main.SelectedIndex = 2
+        Pick(main.lstv_Schedulling, 0)
+        AnswerMessage(DialogResult.Yes)
+        Press(main.tbar_Commands, 3)
+        main.tabControl_Main.SelectedIndex = 3
+        Press(main.tbar_Commands, 11)
+        Assert.Equal("Mar-05-2030", Names(Saved(BS)))
     End Sub
 
     <Fact>
