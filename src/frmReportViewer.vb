@@ -100,8 +100,8 @@ Public Class frmReportViewer
         ElseIf (e.Button.ImageIndex = 4) Then    'Go To Page Button
             Dim frmgotopg As New frmGoTo
             frmgotopg.ShowDialog(Me)
-            ' An empty box or 0 leaves the current page showing.
-            If (frmgotopg.txtboxPgNo.Text <> "") Then
+            ' An empty box, 0 or text that is no number, such as "$", leaves the current page showing.
+            If IsNumeric(frmgotopg.txtboxPgNo.Text) Then
                 If CInt(frmgotopg.txtboxPgNo.Text) <> 0 Then
                     Me.CRprtViewer.ShowNthPage(CInt(frmgotopg.txtboxPgNo.Text))
                 End If

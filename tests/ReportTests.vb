@@ -40,6 +40,13 @@ Public Class ReportTests
                            End Sub)
         Press(viewer.tbarControls, 4)
         Assert.Equal({"Payee 81|Bill|1.00|Jan-20-2030", "Total||81.00|"}, Shown(viewer).Skip(2))
+
+        Answer(Of frmGoTo)(Sub(f)
+                               f.txtboxPgNo.Text = "$"
+                               Ui.Raise(f.btnGo, "OnClick", EventArgs.Empty)
+                           End Sub)
+        Press(viewer.tbarControls, 4)
+        Assert.Equal(3, viewer.CRprtViewer.CurrentPage)
     End Sub
 
     <Fact>
