@@ -86,10 +86,10 @@ Partial Public Class frmMain
             Me.lstv_Schedulling.Items(e.Index).SubItems(6).Text = "No"
         End If
     End Sub
-    Private Sub frmMain_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub frmMain_Closing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The close box never closes the form. It hides it to the tray and saves settings, and
-        ' only the Close menu item ends the program.
-        e.Cancel = True
+        ' only the Close menu item, or Windows ending the session, ends the program.
+        e.Cancel = e.CloseReason <> CloseReason.WindowsShutDown
         Me.WindowState = FormWindowState.Minimized
         Me.Hide()
         Me.miHideShow.Text = "Show"
