@@ -48,9 +48,10 @@ Module ApplicationSettings
 
     'The below Function reads values from the file ASData.ezz
     Public Function loadSettingsFromFile() As Boolean
+        Dim FS As FileStream = Nothing
         Try
             loadSettingsFromFile = True
-            Dim FS As New FileStream(StartupPath & "\ASData.ezz", FileMode.Open, FileAccess.Read)
+            FS = New FileStream(StartupPath & "\ASData.ezz", FileMode.Open, FileAccess.Read)
             Dim sr As New BinaryReader(FS)
             sr.BaseStream.Seek(0, SeekOrigin.Begin)
             RemindBills = CType(sr.ReadByte(), Allow)
@@ -65,6 +66,7 @@ Module ApplicationSettings
             sr.Close()
             FS.Close()
         Catch iox As Exception
+            If Not FS Is Nothing Then FS.Close()
             ' Any read failure, such as a missing or short file, discards values already read and
             ' restores the defaults. Keep these in step with the field initialisers. The file is
             ' then rewritten, and the result of that write is ignored.

@@ -117,12 +117,13 @@ Module BillHistory
 
     'The below Function writes values from the Bill History List to the File BHData.ezz
     Public Function writeToFileFromList(ByRef lstv As ListView) As Boolean
+        Dim FS As FileStream = Nothing
         Try
             writeToFileFromList = True
             Dim i As Integer
             ' FileMode.Create replaces the old file, so the file holds only the rows in the list
             ' now.
-            Dim FS As New FileStream(StartupPath & "\BHData.ezz", FileMode.Create, FileAccess.Write)
+            FS = New FileStream(StartupPath & "\BHData.ezz", FileMode.Create, FileAccess.Write)
             Dim sw As New BinaryWriter(FS)
             ' Each row must have columns 0 to 9. A shorter row throws, and the function returns
             ' False.
@@ -147,17 +148,19 @@ Module BillHistory
             FS.Close()
 
         Catch ex As Exception
+            If Not FS Is Nothing Then FS.Close()
             writeToFileFromList = False
         End Try
     End Function
 
     'The below Function reads values from the file BHData.ezz and writes them in the Bill History List
     Public Function populateListFromFile(ByRef lstv As ListView) As Boolean
+        Dim FS As FileStream = Nothing
         Try
             ' The list is cleared first, so a missing file leaves it empty and returns False.
             lstv.Items.Clear()
             populateListFromFile = True
-            Dim FS As New FileStream(StartupPath & "\BHData.ezz", FileMode.Open, FileAccess.Read)
+            FS = New FileStream(StartupPath & "\BHData.ezz", FileMode.Open, FileAccess.Read)
             Dim sr As New BinaryReader(FS)
             sr.BaseStream.Seek(0, SeekOrigin.Begin)
             Dim i As Integer = 0
@@ -202,6 +205,7 @@ Module BillHistory
             sr.Close()
             FS.Close()
         Catch iox As Exception
+            If Not FS Is Nothing Then FS.Close()
             populateListFromFile = False
         End Try
     End Function

@@ -129,9 +129,10 @@ Module BillSchedule
   ''' existing file.
   ''' </summary>
   Public Function writeToFileFromList(ByRef lstv As ListView) As Boolean
+    Dim mystream As IO.FileStream = Nothing
     Try
       writeToFileFromList = True
-      Dim mystream As New IO.FileStream(Application.StartupPath & "\BSData.ezz", IO.FileMode.Create, IO.FileAccess.Write)
+      mystream = New IO.FileStream(Application.StartupPath & "\BSData.ezz", IO.FileMode.Create, IO.FileAccess.Write)
       Dim mywriter As New IO.BinaryWriter(mystream)
       Dim lvsi As Integer
       For lvsi = 0 To lstv.Items.Count - 1
@@ -148,17 +149,19 @@ Module BillSchedule
       mywriter.Close()
       mystream.Close()
     Catch ex As Exception
+      If Not mystream Is Nothing Then mystream.Close()
       writeToFileFromList = False
     End Try
   End Function
 
   Public Function populateListFromFile(ByRef lstv As ListView) As Boolean
+    Dim mystream As IO.FileStream = Nothing
     Try
       lstv.Items.Clear()
       populateListFromFile = True
       ' The list is cleared first. If a read fails partway, the rows read so far stay in the list
       ' and the function returns False.
-      Dim mystream As New IO.FileStream(Application.StartupPath & "\BSData.ezz", IO.FileMode.Open, IO.FileAccess.Read)
+      mystream = New IO.FileStream(Application.StartupPath & "\BSData.ezz", IO.FileMode.Open, IO.FileAccess.Read)
       Dim myreader As New IO.BinaryReader(mystream)
       myreader.BaseStream.Seek((0), IO.SeekOrigin.Begin)
       Dim lvi As Integer = 0
@@ -188,6 +191,7 @@ Module BillSchedule
       myreader.Close()
       mystream.Close()
     Catch ex As Exception
+      If Not mystream Is Nothing Then mystream.Close()
       populateListFromFile = False
     End Try
   End Function

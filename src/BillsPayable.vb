@@ -15,12 +15,13 @@ Module BillsPayable
     'returns  : Boolean
     '</SUMMARY>
     Public Function writeToFileFromList(ByRef lstv As ListView) As Boolean
+        Dim filestr As FileStream = Nothing
         Try
             writeToFileFromList = True
             Dim writer As BinaryWriter
             ' FileMode.Create truncates the file first, so each save replaces the whole list
             ' rather than appending to it.
-            Dim filestr As New FileStream(Application.StartupPath & "\BPData.ezz", FileMode.Create, FileAccess.ReadWrite)
+            filestr = New FileStream(Application.StartupPath & "\BPData.ezz", FileMode.Create, FileAccess.ReadWrite)
             writer = New BinaryWriter(filestr)
 
             Dim i As Integer
@@ -43,6 +44,7 @@ Module BillsPayable
             writer.Close()
             filestr.Close()
         Catch se As Exception
+            If Not filestr Is Nothing Then filestr.Close()
             Return False
         End Try
 
@@ -59,12 +61,13 @@ Module BillsPayable
     Public Function populateListFromFile(ByRef lstv As ListView) As Boolean
         ' Returns False on any error, such as no file yet; the list has already been cleared, and
         ' any rows read before the error remain.
+        Dim filestr As FileStream = Nothing
         Try
 
             lstv.Items.Clear()
             populateListFromFile = True
             Dim reader As BinaryReader
-            Dim filestr As New FileStream(Application.StartupPath & "\BPData.ezz", FileMode.Open, FileAccess.Read)
+            filestr = New FileStream(Application.StartupPath & "\BPData.ezz", FileMode.Open, FileAccess.Read)
             reader = New BinaryReader(filestr)
             reader.BaseStream.Seek(0, 0)
 
@@ -92,6 +95,7 @@ Module BillsPayable
             reader.Close()
             filestr.Close()
         Catch se As Exception
+            If Not filestr Is Nothing Then filestr.Close()
             Return False
         End Try
     End Function

@@ -16,12 +16,13 @@ Module BillsReceivable
     'returns  : Boolean
     '</SUMMARY>
     Public Function writeToFileFromList(ByRef lstv As ListView) As Boolean
+        Dim filestr As FileStream = Nothing
         Try
             writeToFileFromList = True
             Dim writer As BinaryWriter
             ' FileMode.Create truncates any existing file, so every save rewrites the whole list,
             ' and an empty list leaves an empty file.
-            Dim filestr As New FileStream(Application.StartupPath & "\BRData.ezz", FileMode.Create, FileAccess.ReadWrite)
+            filestr = New FileStream(Application.StartupPath & "\BRData.ezz", FileMode.Create, FileAccess.ReadWrite)
             writer = New BinaryWriter(filestr)
 
             Dim i As Integer
@@ -45,6 +46,7 @@ Module BillsReceivable
             writer.Close()
             filestr.Close()
         Catch se As Exception
+            If Not filestr Is Nothing Then filestr.Close()
             Return False
         End Try
 
@@ -61,12 +63,13 @@ Module BillsReceivable
     Public Function populateListFromFile(ByRef lstv As ListView) As Boolean
         ' Any failure, including a missing file, returns False; rows read before the failure stay
         ' in the list.
+        Dim filestr As FileStream = Nothing
         Try
 
             lstv.Items.Clear()
             populateListFromFile = True
             Dim reader As BinaryReader
-            Dim filestr As New FileStream(Application.StartupPath & "\BRData.ezz", FileMode.Open, FileAccess.Read)
+            filestr = New FileStream(Application.StartupPath & "\BRData.ezz", FileMode.Open, FileAccess.Read)
             reader = New BinaryReader(filestr)
             reader.BaseStream.Seek(0, 0)
 
@@ -93,6 +96,7 @@ Module BillsReceivable
             reader.Close()
             filestr.Close()
         Catch se As Exception
+            If Not filestr Is Nothing Then filestr.Close()
             Return False
         End Try
     End Function

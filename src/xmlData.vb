@@ -27,7 +27,7 @@ Module xmlData
                     .WriteElementString("Particular", Lstv.Items.Item(index).SubItems(1).Text)
 
                     ' Drops the first two characters of the shown amount. An amount shorter than
-                    ' two characters throws, and the function then returns "".
+                    ' two characters throws, and the function then closes the file and returns "".
                     .WriteElementString("Amount", Lstv.Items.Item(index).SubItems(2).Text.Substring(2))
                     .WriteElementString("DueDate", Lstv.Items.Item(index).SubItems(3).Text)
 
@@ -39,6 +39,7 @@ Module xmlData
             mywriter.Flush()
             mywriter.Close()
         Catch ex As Exception
+            If Not mywriter Is Nothing Then mywriter.Close()
             writeBPBR = ""
         End Try
     End Function
@@ -84,6 +85,7 @@ Module xmlData
             mywriter.Flush()
             mywriter.Close()
         Catch ex As Exception
+            If Not mywriter Is Nothing Then mywriter.Close()
             writeHistory = ""
         End Try
     End Function
