@@ -16,7 +16,7 @@ Module xmlData
             With mywriter
                 .Indentation = 4
                 .IndentChar = " "
-                .Formatting = .Indentation
+                .Formatting = Formatting.Indented
 
                 .WriteStartDocument()
                 .WriteComment("This Is A List of Things To Do") 'Writes comment
@@ -54,7 +54,7 @@ Module xmlData
             With mywriter
                 .Indentation = 4
                 .IndentChar = " "
-                .Formatting = .Indentation
+                .Formatting = Formatting.Indented
 
                 .WriteStartDocument()
                 .WriteComment("This Is A List of Things To Do") 'Writes comment
