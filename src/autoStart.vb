@@ -16,6 +16,7 @@ Module autoStart
             Dim subKey As RegistryKey = RegKey.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
             ' Both subs must use the same value name.
             subKey.SetValue("Bill Reminder Ver1.0", cPGM)
+            subKey.Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -25,8 +26,9 @@ Module autoStart
         Try
             Dim RegKey As RegistryKey = Registry.CurrentUser
             Dim subKey As RegistryKey = RegKey.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
-            ' Errors are ignored, including a missing key or a value that was never added.
-            subKey.DeleteValue("Bill Reminder Ver1.0")
+            ' Errors, such as a missing key, are ignored; a value never added is passed over.
+            subKey.DeleteValue("Bill Reminder Ver1.0", False)
+            subKey.Close()
         Catch ex As Exception
         End Try
     End Sub

@@ -149,6 +149,7 @@ Partial Public Class frmMain
             ' The about box is modal and owned by this form, so the main window is blocked until
             ' it closes.
             frmA.ShowDialog(Me)
+            frmA.Dispose()
         Catch ex As Exception
         End Try
     End Sub

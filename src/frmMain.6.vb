@@ -348,8 +348,8 @@ Partial Public Class frmMain
 
             ElseIf Me.tabControl_Main.SelectedIndex = 1 Then
 
-                BillsCommon.showBillDetails(Me, lstv_BR, "From")
                 StatusBar.Panels(0).Text = "Viewing Details"
+                BillsCommon.showBillDetails(Me, lstv_BR, "From")
                 StatusBar.Panels(0).Text = temp
 
             ElseIf Me.tabControl_Main.SelectedIndex = 2 Then
@@ -383,7 +383,7 @@ Partial Public Class frmMain
 
                 ' If no program handles mailto, the error is swallowed. The address stays in the
                 ' status bar either way.
-                Dim p As System.Diagnostics.Process = System.Diagnostics.Process.Start("mailto: software@vendor.example")
+                Dim p As System.Diagnostics.Process = System.Diagnostics.Process.Start("mailto:software@vendor.example")
 
             Catch ex As Exception
 
@@ -553,6 +553,7 @@ Partial Public Class frmMain
                 ' open.
                 report.reportsource = xmlData.writeBPBR(lstv_BP)
                 report.ShowDialog()
+                report.Dispose()
 
                 StatusBar.Panels(0).Text = "Report viewed"
                 xmlData.removeXML("BPBRData.xml")
@@ -571,6 +572,7 @@ Partial Public Class frmMain
                 report.reportType = ReportTypes.Receivable
                 report.reportsource = xmlData.writeBPBR(lstv_BR)
                 report.ShowDialog()
+                report.Dispose()
 
                 StatusBar.Panels(0).Text = "Report viewed"
                 xmlData.removeXML("BPBRData.xml")
@@ -589,6 +591,7 @@ Partial Public Class frmMain
                 report.reportType = ReportTypes.History
                 report.reportsource = xmlData.writeHistory(lstv_History)
                 report.ShowDialog()
+                report.Dispose()
 
                 StatusBar.Panels(0).Text = "Report viewed"
                 xmlData.removeXML("HistoryData.xml")

@@ -183,10 +183,11 @@ Partial Public Class frmMain
             Dim AboutDlg As New frmAbout
             AboutDlg.StartPosition = FormStartPosition.Manual
             ' This places the dialog in the bottom-right corner of the working area. For example,
-            ' a width of 1920 and a dialog width of 400 give Left = 1520.
-            AboutDlg.Left = Screen.GetWorkingArea(AboutDlg).Width - AboutDlg.Width
-            AboutDlg.Top = Screen.GetWorkingArea(AboutDlg).Height - AboutDlg.Height
+            ' a right edge at 1920 and a dialog width of 400 give Left = 1520.
+            AboutDlg.Left = Screen.GetWorkingArea(AboutDlg).Right - AboutDlg.Width
+            AboutDlg.Top = Screen.GetWorkingArea(AboutDlg).Bottom - AboutDlg.Height
             AboutDlg.ShowDialog()
+            AboutDlg.Dispose()
         Catch e1 As Exception
         End Try
     End Sub
@@ -264,7 +265,7 @@ Partial Public Class frmMain
 
     Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
         Try
-            System.Diagnostics.Process.Start("mailto: software@northwindsoftworks.example")
+            System.Diagnostics.Process.Start("mailto:software@northwindsoftworks.example")
         Catch ex As Exception
         End Try
     End Sub
