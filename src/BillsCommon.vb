@@ -381,27 +381,27 @@ Module BillsCommon
                             If ApplicationSettings.ShowPopup = Allow.No And Not .Items(i).BackColor.Equals(Color.Wheat) Then
                                 .Items(i).BackColor = Color.Wheat
                                 If ApplicationSettings.PlayReminderBgSound = Allow.Yes Then
-                                    Dim Timeeplay As New Threading.Thread(AddressOf Sound.PlayReminderSound)
-                                    Timeeplay.Start()
+                                    Dim soundThread As New Threading.Thread(AddressOf Sound.PlayReminderSound)
+                                    soundThread.Start()
                                 End If
                             ElseIf ApplicationSettings.ShowPopup = Allow.Yes Then
-                                Dim ListViewItemToCheck As New frmReminder
-                                ListViewItemToCheck.loadFormData(.Items(i))
+                                Dim reminder As New frmReminder
+                                reminder.loadFormData(.Items(i))
                                 Dim Billtype As String = lstv.Items(i).SubItems(4).Text
                                 If Billtype = "Bill Payable" Then
                                     tabcontrol_main.SelectedIndex = 0
-                                    ListViewItemToCheck.lblFormTitle.Text = "You have a Bill to pay."
+                                    reminder.lblFormTitle.Text = "You have a Bill to pay."
                                 ElseIf Billtype = "Bill Receivable" Then
                                     tabcontrol_main.SelectedIndex = 1
-                                    ListViewItemToCheck.lblFormTitle.Text = "You have a Bill to Receive."
+                                    reminder.lblFormTitle.Text = "You have a Bill to Receive."
                                 End If
                                 ' The undo store is cleared before the popup unless the last
                                 ' action was a delete.
                                 If listBackup.undoState <> BRaction.DELETE Then
                                     listBackup.destroyBackup()
                                 End If
-                                ListViewItemToCheck.ShowDialog()
-                                If ListViewItemToCheck.response = 1 Then
+                                reminder.ShowDialog()
+                                If reminder.response = 1 Then
                                     ' The row is focused and selected because billPaid and
                                     ' billReceived act on FocusedItem and refuse an empty
                                     ' selection.
@@ -414,7 +414,7 @@ Module BillsCommon
                                     End If
                                     BillHistory.writeToFileFromList(lstv_History)
                                 End If
-                                ListViewItemToCheck.Dispose()
+                                reminder.Dispose()
                                 ' The list is saved after the popup whether or not the bill was
                                 ' settled.
                                 If Billtype = "Bill Payable" Then

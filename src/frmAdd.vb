@@ -74,7 +74,7 @@ Public Class frmAdd
         e.Cancel = True
     End Sub
 
-    Private Sub txtbox_Particular_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtbox_Details.KeyPress
+    Private Sub txtbox_Details_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtbox_Details.KeyPress
 
     End Sub
 

@@ -28,7 +28,7 @@ Public Class frmAddSchedule
         End If
     End Sub
 
-    Private Sub frmAdd_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAddSchedule_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Any other status value leaves the designer default, Bill Payable, checked.
         If status = "Bill Payable" Then
             rbtn_BP.Checked = True
@@ -83,7 +83,7 @@ Public Class frmAddSchedule
         Return
     End Sub
 
-    Private Sub frmAdd_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Private Sub frmAddSchedule_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' Closing is always cancelled, so the form is only ever hidden and the caller can still
         ' read response, status and remindIt afterwards.
         e.Cancel = True

@@ -99,7 +99,7 @@ Partial Public Class frmMain
         writeSettingsToFile()
     End Sub
 
-    Private Sub MenuItem12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miClose.Click
+    Private Sub miClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miClose.Click
         'end the application
         writeSettingsToFile()
         ' Dispose is used because Close would raise Closing, and that handler cancels.
@@ -178,7 +178,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub MenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miAboutUs.Click
+    Private Sub miAboutUs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miAboutUs.Click
         Try
             Dim AboutDlg As New frmAbout
             AboutDlg.StartPosition = FormStartPosition.Manual
@@ -199,7 +199,7 @@ Partial Public Class frmMain
         miNormal.Enabled = True
     End Sub
 
-    Private Sub miMazimize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miMaximize.Click
+    Private Sub miMaximize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miMaximize.Click
         Me.WindowState = FormWindowState.Maximized
         miMinimize.Enabled = True
         miMaximize.Enabled = False
