@@ -84,10 +84,10 @@ Partial Public Class frmMain
         Me.chkbox_Remind = New System.Windows.Forms.CheckBox
         Me.ImageList_Tab = New System.Windows.Forms.ImageList(Me.components)
         Me.MainMenu = New System.Windows.Forms.MainMenu
-        Me.MenuItem1 = New System.Windows.Forms.MenuItem
-        Me.MenuItem2 = New System.Windows.Forms.MenuItem
-        Me.MenuItem3 = New System.Windows.Forms.MenuItem
-        Me.MenuItem4 = New System.Windows.Forms.MenuItem
+        Me.miMainHelp = New System.Windows.Forms.MenuItem
+        Me.miMainAboutUs = New System.Windows.Forms.MenuItem
+        Me.miMainSupport = New System.Windows.Forms.MenuItem
+        Me.miMainCalculator = New System.Windows.Forms.MenuItem
         Me.tbar_Commands = New System.Windows.Forms.ToolBar
         Me.Seperator1 = New System.Windows.Forms.ToolBarButton
         Me.Seperator2 = New System.Windows.Forms.ToolBarButton
@@ -854,28 +854,28 @@ Partial Public Class frmMain
         '
         'MainMenu
         '
-        Me.MainMenu.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItem1, Me.MenuItem2, Me.MenuItem3, Me.MenuItem4})
+        Me.MainMenu.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.miMainHelp, Me.miMainAboutUs, Me.miMainSupport, Me.miMainCalculator})
         Me.MainMenu.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         '
-        'MenuItem1
+        'miMainHelp
         '
-        Me.MenuItem1.Index = 0
-        Me.MenuItem1.Text = "&Help"
+        Me.miMainHelp.Index = 0
+        Me.miMainHelp.Text = "&Help"
         '
-        'MenuItem2
+        'miMainAboutUs
         '
-        Me.MenuItem2.Index = 1
-        Me.MenuItem2.Text = "&About Us"
+        Me.miMainAboutUs.Index = 1
+        Me.miMainAboutUs.Text = "&About Us"
         '
-        'MenuItem3
+        'miMainSupport
         '
-        Me.MenuItem3.Index = 2
-        Me.MenuItem3.Text = "&Support"
+        Me.miMainSupport.Index = 2
+        Me.miMainSupport.Text = "&Support"
         '
-        'MenuItem4
+        'miMainCalculator
         '
-        Me.MenuItem4.Index = 3
-        Me.MenuItem4.Text = "&Calculator"
+        Me.miMainCalculator.Index = 3
+        Me.miMainCalculator.Text = "&Calculator"
         '
         'tbar_Commands
         '

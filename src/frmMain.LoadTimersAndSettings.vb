@@ -263,7 +263,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
+    Private Sub miMainSupport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miMainSupport.Click
         Try
             System.Diagnostics.Process.Start("mailto:software@northwindsoftworks.example")
         Catch ex As Exception

@@ -143,7 +143,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub MenuItem2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
+    Private Sub miMainAboutUs_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles miMainAboutUs.Click
         Try
             Dim frmA As New frmAbout()
             ' The about box is modal and owned by this form, so the main window is blocked until
@@ -154,7 +154,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub MenuItem4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
+    Private Sub miMainCalculator_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles miMainCalculator.Click
         Try
             ' The calculator is started as a separate process by name. If it cannot be found or
             ' started, the error is ignored and nothing is shown.

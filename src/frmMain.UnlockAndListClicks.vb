@@ -148,7 +148,7 @@ Partial Public Class frmMain
         BillSchedule.writeToFileFromList(lstv_Schedulling)
     End Sub
 
-    Private Sub MenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
+    Private Sub miMainHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles miMainHelp.Click
         ' A missing help file or viewer is ignored silently, and the menu item then does nothing.
         Try
             Process.Start(Application.StartupPath & "\help.chm")
@@ -157,7 +157,7 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Same action as MenuItem1.
+    ''' Same action as miMainHelp.
     ''' </summary>
     Private Sub miHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miHelp.Click
         Try

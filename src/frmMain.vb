@@ -100,7 +100,7 @@ Partial Public Class frmMain
     Friend WithEvents miCMenuDHeading As System.Windows.Forms.MenuItem
     Friend WithEvents tbbtnReceived As System.Windows.Forms.ToolBarButton
     Friend WithEvents tbbtnPaid As System.Windows.Forms.ToolBarButton
-    Friend WithEvents MenuItem4 As System.Windows.Forms.MenuItem
+    Friend WithEvents miMainCalculator As System.Windows.Forms.MenuItem
     Friend WithEvents btn_Register As System.Windows.Forms.Button
     Friend WithEvents ColHdr_SchAmnt As System.Windows.Forms.ColumnHeader
     Friend WithEvents ColHdr_SchParticular As System.Windows.Forms.ColumnHeader
@@ -131,9 +131,9 @@ Partial Public Class frmMain
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItem3 As System.Windows.Forms.MenuItem
+    Friend WithEvents miMainHelp As System.Windows.Forms.MenuItem
+    Friend WithEvents miMainAboutUs As System.Windows.Forms.MenuItem
+    Friend WithEvents miMainSupport As System.Windows.Forms.MenuItem
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents Label13 As System.Windows.Forms.Label
     Friend WithEvents lstv_Schedulling As System.Windows.Forms.ListView

@@ -22,7 +22,7 @@ Partial Public Class frmReportViewer
     Friend WithEvents ToolBarButton14 As System.Windows.Forms.ToolBarButton
     Friend WithEvents ToolBarButton4 As System.Windows.Forms.ToolBarButton
     Friend WithEvents ToolBarButton5 As System.Windows.Forms.ToolBarButton
-    Friend WithEvents MenuItem11 As System.Windows.Forms.MenuItem
+    Friend WithEvents miFindNew As System.Windows.Forms.MenuItem
     Friend WithEvents ToolBarButton6 As System.Windows.Forms.ToolBarButton
     Friend WithEvents ToolBarButton13 As System.Windows.Forms.ToolBarButton
     Friend WithEvents ToolBarButton7 As System.Windows.Forms.ToolBarButton
@@ -30,21 +30,21 @@ Partial Public Class frmReportViewer
     Friend WithEvents ToolBarButton11 As System.Windows.Forms.ToolBarButton
     Friend WithEvents ToolBarButton10 As System.Windows.Forms.ToolBarButton
     Friend WithEvents ToolBarButton8 As System.Windows.Forms.ToolBarButton
-    Friend WithEvents MenuItem4 As System.Windows.Forms.MenuItem
+    Friend WithEvents miZoom300 As System.Windows.Forms.MenuItem
     Friend WithEvents ToolBarButton9 As System.Windows.Forms.ToolBarButton
     Friend WithEvents tbarControls As System.Windows.Forms.ToolBar
     Friend WithEvents CMenu_Zoom As System.Windows.Forms.ContextMenu
-    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItem3 As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItem5 As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItem6 As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItem7 As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItem8 As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItem9 As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItem10 As System.Windows.Forms.MenuItem
+    Friend WithEvents miPageWidth As System.Windows.Forms.MenuItem
+    Friend WithEvents miWholePage As System.Windows.Forms.MenuItem
+    Friend WithEvents miZoom400 As System.Windows.Forms.MenuItem
+    Friend WithEvents miZoom200 As System.Windows.Forms.MenuItem
+    Friend WithEvents miZoom150 As System.Windows.Forms.MenuItem
+    Friend WithEvents miZoom100 As System.Windows.Forms.MenuItem
+    Friend WithEvents miZoom75 As System.Windows.Forms.MenuItem
+    Friend WithEvents miZoom50 As System.Windows.Forms.MenuItem
+    Friend WithEvents miZoom25 As System.Windows.Forms.MenuItem
     Friend WithEvents CMenu_Find As System.Windows.Forms.ContextMenu
-    Friend WithEvents MenuItem12 As System.Windows.Forms.MenuItem
+    Friend WithEvents miFindNext As System.Windows.Forms.MenuItem
     Friend WithEvents ToolBarButton15 As System.Windows.Forms.ToolBarButton
 
     'NOTE: The following procedure is required by the Windows Form Designer
@@ -69,20 +69,20 @@ Partial Public Class frmReportViewer
         Me.ToolBarButton11 = New System.Windows.Forms.ToolBarButton
         Me.ToolBarButton12 = New System.Windows.Forms.ToolBarButton
         Me.CMenu_Zoom = New System.Windows.Forms.ContextMenu
-        Me.MenuItem1 = New System.Windows.Forms.MenuItem
-        Me.MenuItem2 = New System.Windows.Forms.MenuItem
-        Me.MenuItem3 = New System.Windows.Forms.MenuItem
-        Me.MenuItem4 = New System.Windows.Forms.MenuItem
-        Me.MenuItem5 = New System.Windows.Forms.MenuItem
-        Me.MenuItem6 = New System.Windows.Forms.MenuItem
-        Me.MenuItem7 = New System.Windows.Forms.MenuItem
-        Me.MenuItem8 = New System.Windows.Forms.MenuItem
-        Me.MenuItem9 = New System.Windows.Forms.MenuItem
-        Me.MenuItem10 = New System.Windows.Forms.MenuItem
+        Me.miPageWidth = New System.Windows.Forms.MenuItem
+        Me.miWholePage = New System.Windows.Forms.MenuItem
+        Me.miZoom400 = New System.Windows.Forms.MenuItem
+        Me.miZoom300 = New System.Windows.Forms.MenuItem
+        Me.miZoom200 = New System.Windows.Forms.MenuItem
+        Me.miZoom150 = New System.Windows.Forms.MenuItem
+        Me.miZoom100 = New System.Windows.Forms.MenuItem
+        Me.miZoom75 = New System.Windows.Forms.MenuItem
+        Me.miZoom50 = New System.Windows.Forms.MenuItem
+        Me.miZoom25 = New System.Windows.Forms.MenuItem
         Me.ToolBarButton13 = New System.Windows.Forms.ToolBarButton
         Me.CMenu_Find = New System.Windows.Forms.ContextMenu
-        Me.MenuItem11 = New System.Windows.Forms.MenuItem
-        Me.MenuItem12 = New System.Windows.Forms.MenuItem
+        Me.miFindNew = New System.Windows.Forms.MenuItem
+        Me.miFindNext = New System.Windows.Forms.MenuItem
         Me.ToolBarButton15 = New System.Windows.Forms.ToolBarButton
         Me.ImageListRV = New System.Windows.Forms.ImageList(Me.components)
         Me.SuspendLayout()
@@ -190,57 +190,57 @@ Partial Public Class frmReportViewer
         '
         'CMenu_Zoom
         '
-        Me.CMenu_Zoom.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItem1, Me.MenuItem2, Me.MenuItem3, Me.MenuItem4, Me.MenuItem5, Me.MenuItem6, Me.MenuItem7, Me.MenuItem8, Me.MenuItem9, Me.MenuItem10})
+        Me.CMenu_Zoom.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.miPageWidth, Me.miWholePage, Me.miZoom400, Me.miZoom300, Me.miZoom200, Me.miZoom150, Me.miZoom100, Me.miZoom75, Me.miZoom50, Me.miZoom25})
         '
-        'MenuItem1
+        'miPageWidth
         '
-        Me.MenuItem1.Index = 0
-        Me.MenuItem1.Text = "Page Width"
+        Me.miPageWidth.Index = 0
+        Me.miPageWidth.Text = "Page Width"
         '
-        'MenuItem2
+        'miWholePage
         '
-        Me.MenuItem2.Index = 1
-        Me.MenuItem2.Text = "Whole Page"
+        Me.miWholePage.Index = 1
+        Me.miWholePage.Text = "Whole Page"
         '
-        'MenuItem3
+        'miZoom400
         '
-        Me.MenuItem3.Index = 2
-        Me.MenuItem3.Text = "400%"
+        Me.miZoom400.Index = 2
+        Me.miZoom400.Text = "400%"
         '
-        'MenuItem4
+        'miZoom300
         '
-        Me.MenuItem4.Index = 3
-        Me.MenuItem4.Text = "300%"
+        Me.miZoom300.Index = 3
+        Me.miZoom300.Text = "300%"
         '
-        'MenuItem5
+        'miZoom200
         '
-        Me.MenuItem5.Index = 4
-        Me.MenuItem5.Text = "200%"
+        Me.miZoom200.Index = 4
+        Me.miZoom200.Text = "200%"
         '
-        'MenuItem6
+        'miZoom150
         '
-        Me.MenuItem6.Index = 5
-        Me.MenuItem6.Text = "150%"
+        Me.miZoom150.Index = 5
+        Me.miZoom150.Text = "150%"
         '
-        'MenuItem7
+        'miZoom100
         '
-        Me.MenuItem7.Index = 6
-        Me.MenuItem7.Text = "100%"
+        Me.miZoom100.Index = 6
+        Me.miZoom100.Text = "100%"
         '
-        'MenuItem8
+        'miZoom75
         '
-        Me.MenuItem8.Index = 7
-        Me.MenuItem8.Text = "75%"
+        Me.miZoom75.Index = 7
+        Me.miZoom75.Text = "75%"
         '
-        'MenuItem9
+        'miZoom50
         '
-        Me.MenuItem9.Index = 8
-        Me.MenuItem9.Text = "50%"
+        Me.miZoom50.Index = 8
+        Me.miZoom50.Text = "50%"
         '
-        'MenuItem10
+        'miZoom25
         '
-        Me.MenuItem10.Index = 9
-        Me.MenuItem10.Text = "25%"
+        Me.miZoom25.Index = 9
+        Me.miZoom25.Text = "25%"
         '
         'ToolBarButton13
         '
@@ -251,17 +251,17 @@ Partial Public Class frmReportViewer
         '
         'CMenu_Find
         '
-        Me.CMenu_Find.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItem11, Me.MenuItem12})
+        Me.CMenu_Find.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.miFindNew, Me.miFindNext})
         '
-        'MenuItem11
+        'miFindNew
         '
-        Me.MenuItem11.Index = 0
-        Me.MenuItem11.Text = "Find New"
+        Me.miFindNew.Index = 0
+        Me.miFindNew.Text = "Find New"
         '
-        'MenuItem12
+        'miFindNext
         '
-        Me.MenuItem12.Index = 1
-        Me.MenuItem12.Text = "Find Next...."
+        Me.miFindNext.Index = 1
+        Me.miFindNext.Text = "Find Next...."
         '
         'ToolBarButton15
         '

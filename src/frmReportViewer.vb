@@ -178,54 +178,54 @@ Public Class frmReportViewer
 
     End Sub
 
-    Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
+    Private Sub miPageWidth_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miPageWidth.Click
         Me.CRprtViewer.Zoom(1)
     End Sub
 
-    Private Sub MenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
+    Private Sub miWholePage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miWholePage.Click
         Me.CRprtViewer.Zoom(2)
     End Sub
 
-    Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
+    Private Sub miZoom400_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miZoom400.Click
         Me.CRprtViewer.Zoom(400)
     End Sub
 
-    Private Sub MenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
+    Private Sub miZoom300_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miZoom300.Click
         Me.CRprtViewer.Zoom(300)
     End Sub
 
-    Private Sub MenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
+    Private Sub miZoom200_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miZoom200.Click
         Me.CRprtViewer.Zoom(200)
     End Sub
 
-    Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
+    Private Sub miZoom150_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miZoom150.Click
         Me.CRprtViewer.Zoom(150)
     End Sub
 
-    Private Sub MenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem7.Click
+    Private Sub miZoom100_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miZoom100.Click
         Me.CRprtViewer.Zoom(100)
     End Sub
 
-    Private Sub MenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem8.Click
+    Private Sub miZoom75_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miZoom75.Click
         Me.CRprtViewer.Zoom(75)
     End Sub
 
-    Private Sub MenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem9.Click
+    Private Sub miZoom50_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miZoom50.Click
         Me.CRprtViewer.Zoom(50)
     End Sub
 
-    Private Sub MenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem10.Click
+    Private Sub miZoom25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miZoom25.Click
         Me.CRprtViewer.Zoom(25)
     End Sub
 
-    Private Sub MenuItem12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem12.Click
+    Private Sub miFindNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miFindNext.Click
         ' Does nothing until Find New has stored some text.
         If (lastSearchString <> "") Then
             Me.CRprtViewer.SearchForText(lastSearchString)
         End If
     End Sub
 
-    Private Sub MenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem11.Click
+    Private Sub miFindNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miFindNew.Click
         Dim frmSearchRpt As New frmSearchReport
         frmSearchRpt.txtboxFindText.Text = Me.lastSearchString
         frmSearchRpt.ShowDialog(Me)

@@ -235,7 +235,7 @@ Public Class MenuJobTests
                                        Ui.Raise(f.btnOK, "OnClick", EventArgs.Empty)
                                    End Sub)
         Next
-        Ui.Raise(main.MenuItem2, "OnClick", EventArgs.Empty)
+        Ui.Raise(main.miMainAboutUs, "OnClick", EventArgs.Empty)
         Ui.Raise(main.miAboutUs, "OnClick", EventArgs.Empty)
         Assert.Equal(2, seen)
         Assert.Empty(Application.OpenForms.OfType(Of frmAbout)())
@@ -250,7 +250,7 @@ Public Class MenuJobTests
         Assert.Equal("Email: software@vendor.example", main.StatusBar.Panels(0).Text)
         Ui.Press(main.tbar_Commands, 9)
         Assert.Equal("Web Site: http:\\www.vendor.example", main.StatusBar.Panels(0).Text)
-        For Each item In {main.MenuItem1, main.miHelp, main.MenuItem3, main.MenuItem4}
+        For Each item In {main.miMainHelp, main.miHelp, main.miMainSupport, main.miMainCalculator}
             Ui.Raise(item, "OnClick", EventArgs.Empty)
         Next
     End Sub
