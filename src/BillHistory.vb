@@ -163,7 +163,6 @@ Module BillHistory
             FS = New FileStream(StartupPath & "\BHData.ezz", FileMode.Open, FileAccess.Read)
             Dim sr As New BinaryReader(FS)
             sr.BaseStream.Seek(0, SeekOrigin.Begin)
-            Dim i As Integer = 0
             Dim s As String
             ' A truncated record makes ReadString throw, which returns False. Rows read before it
             ' stay in the list.

@@ -164,7 +164,6 @@ Module BillSchedule
       mystream = New IO.FileStream(Application.StartupPath & "\BSData.ezz", IO.FileMode.Open, IO.FileAccess.Read)
       Dim myreader As New IO.BinaryReader(mystream)
       myreader.BaseStream.Seek((0), IO.SeekOrigin.Begin)
-      Dim lvi As Integer = 0
       Dim lvw As ListViewItem
       ' Each pass consumes one whole eight-string record. A file cut short mid-record throws on
       ' the next ReadString.

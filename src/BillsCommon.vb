@@ -287,7 +287,7 @@ Module BillsCommon
 
         ' A decimal point is always refused, so only digits and Backspace (Chr(8)) get through.
         ' The decimals are entered in a separate box.
-        If CStr(e.KeyChar) = "." Then
+        If e.KeyChar = "." Then
             e.Handled = True
         ElseIf Not IsNumeric(e.KeyChar) And e.KeyChar <> Chr(8) And e.KeyChar <> "." Then
             e.Handled = True

@@ -30,7 +30,7 @@ Partial Public Class frmMain
 
                 addPayableBill.lbl_Heading.Text = "Add New Payable Bill"
                 addPayableBill.lblHeading.Text = "Payee"
-                addPayableBill.numUDdaysBefore.Value = CInt(ApplicationSettings.DaysBefore)
+                addPayableBill.numUDdaysBefore.Value = ApplicationSettings.DaysBefore
                 ' The dialog opens 8 px right of the main form's left edge and 108 px above its
                 ' bottom. For example, a form at (100, 50) with height 600 places it at (108,
                 ' 542).
@@ -85,7 +85,7 @@ Partial Public Class frmMain
 
                 addReceivableBill.lbl_Heading.Text = "Add New Receivable Bill"
                 addReceivableBill.lblHeading.Text = "From"
-                addReceivableBill.numUDdaysBefore.Value = CInt(ApplicationSettings.DaysBefore)
+                addReceivableBill.numUDdaysBefore.Value = ApplicationSettings.DaysBefore
                 addReceivableBill.SetBounds(Me.Location.X + 8, Me.Location.Y + Me.Height - 108, addReceivableBill.Width, addReceivableBill.Height)
 
                 addReceivableBill.ShowDialog(Me)
@@ -126,7 +126,7 @@ Partial Public Class frmMain
                 Dim addScheduledBill As New frmAddSchedule
 
                 addScheduledBill.lbl_Heading.Text = "Add New Schedule"
-                addScheduledBill.numUDdaysBefore.Value = CInt(ApplicationSettings.DaysBefore)
+                addScheduledBill.numUDdaysBefore.Value = ApplicationSettings.DaysBefore
                 addScheduledBill.SetBounds(Me.Location.X + 8, Me.Location.Y + Me.Height - 108, addScheduledBill.Width, addScheduledBill.Height)
                 addScheduledBill.ShowDialog(Me)
 
@@ -383,7 +383,7 @@ Partial Public Class frmMain
 
                 ' If no program handles mailto, the error is swallowed. The address stays in the
                 ' status bar either way.
-                Dim p As System.Diagnostics.Process = System.Diagnostics.Process.Start("mailto:software@vendor.example")
+                System.Diagnostics.Process.Start("mailto:software@vendor.example")
 
             Catch ex As Exception
 
@@ -397,7 +397,7 @@ Partial Public Class frmMain
             Try
 
                 ' Launch errors are swallowed the same way, and the status bar keeps the address.
-                Dim p As System.Diagnostics.Process = System.Diagnostics.Process.Start("explorer.exe", "http:\\www.vendor.example")
+                System.Diagnostics.Process.Start("explorer.exe", "http:\\www.vendor.example")
 
             Catch ex As Exception
 

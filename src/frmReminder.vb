@@ -91,7 +91,7 @@ Public Class frmReminder
             Me.txtboxParticular.Text = .SubItems(1).Text
             ' Drops the first two characters, so "$ 12.50" becomes "12.50". Text shorter than two
             ' characters throws.
-            Me.txtboxAmount.Text = CStr(.SubItems(2).Text.Substring(2))
+            Me.txtboxAmount.Text = .SubItems(2).Text.Substring(2)
             Me.txtboxDueDate.Text = .SubItems(3).Text
             Me.dtpNewDate.Value = CDate(.SubItems(3).Text)
 
