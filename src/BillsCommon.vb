@@ -188,7 +188,7 @@ Module BillsCommon
         ' Cells that are not empty must start with a two-character prefix such as "$ ", e.g. "$
         ' 1,234.50" adds 1234.5. On an error, the method shows the message and returns the total
         ' reached so far.
-        Dim Totalsum, Currentsum As Double
+        Dim Totalsum As Double
         Totalsum = 0
         Try
             Dim Valuestr As String
