@@ -1,5 +1,5 @@
 Public Class BillTests
-    Inherits Job
+    Inherits FreshAppTest
 
     <Fact>
     Public Sub AddPayableBillKeepsBlankFieldsOpenThenAddsRowTotalAndFile()

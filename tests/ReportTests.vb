@@ -1,5 +1,5 @@
 Public Class ReportTests
-    Inherits Job
+    Inherits FreshAppTest
 
     Private Function Open(ByVal type As ReportTypes, ByVal source As String) As frmReportViewer
         Dim viewer As New frmReportViewer

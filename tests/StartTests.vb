@@ -1,5 +1,5 @@
 Public Class StartTests
-    Inherits Job
+    Inherits FreshAppTest
 
     <Fact>
     Public Sub StartLoadsListsAndTotalsBehindTheTrialCheck()

@@ -152,7 +152,7 @@ End Module
 ''' <summary>
 ''' Each test starts on a fresh data folder, registry and trial, and closes its forms at the end.
 ''' </summary>
-Public MustInherit Class Job
+Public MustInherit Class FreshAppTest
     Implements IDisposable
 
     Public Sub New()

@@ -1,5 +1,5 @@
-Public Class ListJobTests
-    Inherits Job
+Public Class ListTests
+    Inherits FreshAppTest
 
     Private Shared ReadOnly Today As String = Date.Today.ToString("MMM-dd-yyyy")
 

@@ -4,8 +4,8 @@ Imports Microsoft.Win32
 ''' Sounds go through ALSA to the file that BR_SOUND_FILE names (asound.conf): ALSA opens it when a
 ''' sound starts, and a wave longer than ALSA's buffer gets bytes at once.
 ''' </summary>
-Public Class SettingsJobTests
-    Inherits Job
+Public Class SettingsTests
+    Inherits FreshAppTest
 
     <Fact>
     Public Sub SettingsTabSavesOnCloseAndLoadsAtNextStart()
@@ -114,8 +114,8 @@ Public Class SettingsJobTests
     End Sub
 End Class
 
-Public Class RegistrationJobTests
-    Inherits Job
+Public Class RegistrationTests
+    Inherits FreshAppTest
 
     <Fact>
     Public Sub StartsCountTheTrialAndAClickCopiesTheProductId()
@@ -187,8 +187,8 @@ Public Class RegistrationJobTests
     End Sub
 End Class
 
-Public Class WindowJobTests
-    Inherits Job
+Public Class WindowTests
+    Inherits FreshAppTest
 
     <Fact>
     Public Sub CloseBoxHidesToTrayAndTrayMenuShowsSizesAndEnds()
@@ -223,8 +223,8 @@ Public Class WindowJobTests
     End Sub
 End Class
 
-Public Class MenuJobTests
-    Inherits Job
+Public Class MenuTests
+    Inherits FreshAppTest
 
     <Fact>
     Public Sub AboutUsFromMenuAndTrayOpensAndOkCloses()
@@ -256,8 +256,8 @@ Public Class MenuJobTests
     End Sub
 End Class
 
-Public Class SoundJobTests
-    Inherits Job
+Public Class SoundTests
+    Inherits FreshAppTest
 
     ''' <summary>
     ''' The effect waves are shorter than ALSA's buffer and Mono's player never drains it, so they

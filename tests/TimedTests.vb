@@ -1,9 +1,9 @@
 ''' <summary>
-''' Job 11 (filter and highlight through frmFilter), job 14 (reminders on Timer_Reminder) and
-''' job 15 (monthly schedules on Timer_Schedule), each as frmMain joins them.
+''' Filtering and highlighting through frmFilter, reminders on Timer_Reminder and monthly schedules
+''' on Timer_Schedule, each as frmMain joins them.
 ''' </summary>
-Public Class TimedJobTests
-    Inherits Job
+Public Class TimedTests
+    Inherits FreshAppTest
 
     Private Const Refused As String = "Please refresh data in the list to remove filter."
 
@@ -24,7 +24,7 @@ Public Class TimedJobTests
         Return lstv.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(col).Text).ToArray()
     End Function
 
-    ' ---------- Job 11: filter and highlight ----------
+    ' ---------- Filter and highlight ----------
 
     <Fact>
     Public Sub FilterByPayeeRefusesAddEditDeleteUntilRefresh()
@@ -105,7 +105,7 @@ Public Class TimedJobTests
         Assert.Equal({"Please select an record from list."}, Ui.Messages)
     End Sub
 
-    ' ---------- Job 14: reminders ----------
+    ' ---------- Reminders ----------
 
     <Fact>
     Public Sub ReminderPaidAndReceivedMoveTheBillsToHistory()
@@ -195,7 +195,7 @@ Public Class TimedJobTests
         Assert.Equal(0, getDateDiff(Date.Today.ToString(f), Date.Today, "0"))
     End Sub
 
-    ' ---------- Job 15: monthly schedules ----------
+    ' ---------- Monthly schedules ----------
 
     ''' <summary>
     ''' Rows due this month or a month already passed are copied, not those due next year. The payable row
